@@ -6,6 +6,7 @@ Imports Your_Favs
 ' One class, so the tests run one at a time: they share urls.fav in the program's folder.
 Public Class FrmMainTests
 
+    ' CodeBase, as the runner may run a shadow copy of the assembly.
     Private Shared ReadOnly Output As String = Path.GetDirectoryName(New Uri(GetType(frmMain).Assembly.CodeBase).LocalPath)
     Private Shared ReadOnly Stub As String = Path.GetFullPath(Path.Combine(Output, "../../../../stubs/browser"))
 
@@ -23,16 +24,21 @@ Public Class FrmMainTests
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.Controls("lstUrls"), {EventArgs.Empty})
     End Sub
 
+    Private Function Appears(file As String) As Boolean
+        Dim waited = 0
+        While Not IO.File.Exists(file) AndAlso waited < 300
+            Threading.Thread.Sleep(100) : waited += 1
+        End While
+        Return IO.File.Exists(file)
+    End Function
+
     <Fact>
     Public Sub Start_ExeOpensItsWindowAndCreatesUrlsFav_FormLoadsListSelectingLast()
         Dim fav = Path.Combine(Output, "urls.fav")
         File.Delete(fav)
         Dim exe = Process.Start(New ProcessStartInfo("mono", "YourFavs.exe") With {.UseShellExecute = False, .WorkingDirectory = Output})
         Try
-            Dim waited = 0
-            While Not File.Exists(fav) AndAlso waited < 300
-                Threading.Thread.Sleep(100) : waited += 1
-            End While
+            Assert.True(Appears(fav))
             Assert.False(exe.HasExited)
             Assert.Equal(0L, New FileInfo(fav).Length)
         Finally
@@ -80,11 +86,7 @@ Public Class FrmMainTests
     Public Sub Visit_DoubleClickStartsTheSelectedEntry()
         Dim form = ShowWith(Stub)
         DoubleClick(form)
-        Dim waited = 0
-        While Not File.Exists("browser.log") AndAlso waited < 100
-            Threading.Thread.Sleep(100) : waited += 1
-        End While
-        Assert.True(File.Exists("browser.log"))
+        Assert.True(Appears("browser.log"))
         form.Close()
     End Sub
 
