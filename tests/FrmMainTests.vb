@@ -24,12 +24,12 @@ Public Class FrmMainTests
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.Controls("lstUrls"), {EventArgs.Empty})
     End Sub
 
-    Private Function Appears(file As String) As Boolean
+    Private Function Appears(name As String) As Boolean
         Dim waited = 0
-        While Not IO.File.Exists(file) AndAlso waited < 300
+        While Not File.Exists(name) AndAlso waited < 300
             Threading.Thread.Sleep(100) : waited += 1
         End While
-        Return IO.File.Exists(file)
+        Return File.Exists(name)
     End Function
 
     <Fact>
