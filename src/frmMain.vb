@@ -32,7 +32,7 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        If My.Computer.FileSystem.FileExists(Application.StartupPath + "/urls.fav") Then
+        If My.Computer.FileSystem.FileExists("urls.fav") Then
             Dim Read_Async As New IO.StreamReader("urls.fav", True)
             While Read_Async.Peek > -1
                 lstUrls.Items.Add(Read_Async.ReadLine)

@@ -10,7 +10,7 @@ Public Class FrmMainTests
     Private Shared ReadOnly Output As String = Path.GetDirectoryName(New Uri(GetType(frmMain).Assembly.CodeBase).LocalPath)
     Private Shared ReadOnly Stub As String = Path.GetFullPath(Path.Combine(Output, "../../../../stubs/browser"))
 
-    ' The program keeps urls.fav in the current folder and looks for it in its own folder.
+    ' The program keeps urls.fav in the current folder.
     Private Function ShowWith(ParamArray lines As String()) As frmMain
         Directory.SetCurrentDirectory(Application.StartupPath)
         File.Delete("browser.log")
@@ -49,6 +49,16 @@ Public Class FrmMainTests
         Dim lst = CType(form.Controls("lstUrls"), ListBox)
         Assert.Equal({"https://a.example", "https://b.example"}, lst.Items.Cast(Of String)())
         Assert.Equal(1, lst.SelectedIndex)
+        form.Close()
+
+        ' Started from another folder, it loads the urls.fav there.
+        Dim other = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "yourfavs-other")).FullName
+        File.WriteAllLines(Path.Combine(other, "urls.fav"), {"https://c.example"})
+        File.Delete("urls.fav")
+        Directory.SetCurrentDirectory(other)
+        form = New frmMain
+        form.Show()
+        Assert.Equal({"https://c.example"}, CType(form.Controls("lstUrls"), ListBox).Items.Cast(Of String)())
         form.Close()
     End Sub
 
