@@ -10,9 +10,9 @@ Public Class FrmMainTests
     Private Shared ReadOnly Output As String = Path.GetDirectoryName(New Uri(GetType(frmMain).Assembly.CodeBase).LocalPath)
     Private Shared ReadOnly Stub As String = Path.GetFullPath(Path.Combine(Output, "../../../../stubs/browser"))
 
-    ' The program keeps urls.fav in the current folder.
+    ' The program keeps urls.fav in the current folder: here the output folder, not the runner's StartupPath.
     Private Function ShowWith(ParamArray lines As String()) As frmMain
-        Directory.SetCurrentDirectory(Application.StartupPath)
+        Directory.SetCurrentDirectory(Output)
         File.Delete("browser.log")
         File.WriteAllLines("urls.fav", lines)
         Dim form As New frmMain
@@ -45,20 +45,12 @@ Public Class FrmMainTests
             If Not exe.HasExited Then exe.Kill()
         End Try
 
+        ' With none in StartupPath, the list can only come from the current folder's urls.fav.
+        File.Delete(Path.Combine(Application.StartupPath, "urls.fav"))
         Dim form = ShowWith("https://a.example", "https://b.example")
         Dim lst = CType(form.Controls("lstUrls"), ListBox)
         Assert.Equal({"https://a.example", "https://b.example"}, lst.Items.Cast(Of String)())
         Assert.Equal(1, lst.SelectedIndex)
-        form.Close()
-
-        ' Started from another folder, it loads the urls.fav there.
-        Dim other = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "yourfavs-other")).FullName
-        File.WriteAllLines(Path.Combine(other, "urls.fav"), {"https://c.example"})
-        File.Delete("urls.fav")
-        Directory.SetCurrentDirectory(other)
-        form = New frmMain
-        form.Show()
-        Assert.Equal({"https://c.example"}, CType(form.Controls("lstUrls"), ListBox).Items.Cast(Of String)())
         form.Close()
     End Sub
 
