@@ -2,11 +2,11 @@ Public Class frmMain
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         ' True appends rather than overwriting.
-        Dim Write_Async As New IO.StreamWriter("urls.fav", True)
+        Dim Writer As New IO.StreamWriter("urls.fav", True)
         lstUrls.Items.Add(txtUrl.Text)
         lstUrls.SelectedIndex = lstUrls.SelectedIndex + 1
-        Write_Async.WriteLine(txtUrl.Text)
-        Write_Async.Close()
+        Writer.WriteLine(txtUrl.Text)
+        Writer.Close()
     End Sub
 
     Private Sub btnFinished_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinished.Click
@@ -33,18 +33,18 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If My.Computer.FileSystem.FileExists("urls.fav") Then
-            Dim Read_Async As New IO.StreamReader("urls.fav", True)
-            While Read_Async.Peek > -1
-                lstUrls.Items.Add(Read_Async.ReadLine)
+            Dim Reader As New IO.StreamReader("urls.fav", True)
+            While Reader.Peek > -1
+                lstUrls.Items.Add(Reader.ReadLine)
                 ' Selection starts at -1 and rises by one per line read, so it ends on the last
                 ' entry loaded.
                 lstUrls.SelectedIndex = lstUrls.SelectedIndex + 1
             End While
-            Read_Async.Close()
+            Reader.Close()
         Else
             ' Creates an empty file so later reads and removals find it.
-            Dim Write_Async As New IO.StreamWriter("urls.fav", True)
-            Write_Async.Close()
+            Dim Writer As New IO.StreamWriter("urls.fav", True)
+            Writer.Close()
         End If
     End Sub
 
